@@ -8,7 +8,14 @@ Public Class frmLookupTest
         Dim s As DirectoryServices.DirectorySearcher
         ' find name of current domain
         s = New DirectoryServices.DirectorySearcher()
-        sContainer = s.SearchRoot.Path
+        If s.SearchRoot Is Nothing Then
+            ' Mono binds no domain here: read it from its default entry (the configured server)
+            s.SearchRoot = New DirectoryServices.DirectoryEntry
+            s.SearchScope = DirectoryServices.SearchScope.Base
+            sContainer = s.FindOne.Path
+        Else
+            sContainer = s.SearchRoot.Path
+        End If
         txtContainer.Text = sContainer
         ' load list of Authentication Types
         With cboAuth
