@@ -3,7 +3,6 @@ Option Explicit On
 
 Namespace My
 
-    'NOTE: This file is maintained by the project's Application settings.
     Partial Friend Class MyApplication
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
