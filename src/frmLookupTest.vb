@@ -38,7 +38,7 @@ Public Class frmLookupTest
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Try
-            Dim r As DirectoryServices.SearchResultCollection
+            Dim r As DirectoryServices.SearchResultCollection = Nothing
             Dim de As DirectoryServices.DirectoryEntry
             Dim ds As DirectoryServices.DirectorySearcher
 
@@ -111,6 +111,11 @@ Public Class frmLookupTest
                 End If
             Catch x As Exception
                 LogTrace(x.ToString)
+            Finally
+                ' release the directory resources of this search
+                If r IsNot Nothing Then r.Dispose()
+                ds.Dispose()
+                de.Dispose()
             End Try
         Catch x As Exception
             LogTrace(x.ToString)
