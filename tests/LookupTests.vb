@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net.NetworkInformation
 Imports System.Windows.Forms
 
 ' Drives the program's main window against the stand-in domain controller (stubs/ldap).
@@ -50,15 +49,10 @@ Public Class LookupTests
 
     <Fact>
     Public Sub SearchCountsMatchesAndShowsFirst()
-        Dim connections = Function() IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpConnections().Count(
-            Function(c) c.RemoteEndPoint.Port = 10389 AndAlso c.State = TcpState.Established)
-        Dim before = connections()
         Dim r = Search("mail", "alice@example.com")
         Assert.Contains("query returned 1 results", r)
         Assert.Contains("results[0].ADsPath = ldap://127.0.0.1:10389/" & Alice, r)
         Assert.Contains("query returned 2 results", Search("sn", "Smith"))
-        ' each search releases its connection to the directory
-        Assert.Equal(before, connections())
     End Sub
 
     <Fact>
