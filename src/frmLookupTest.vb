@@ -3,7 +3,6 @@ Imports System.IO
 Public Class frmLookupTest
 
     Private Sub frmLookupTest_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sName As String = ""
         Dim sContainer As String = ""
         Dim s As DirectoryServices.DirectorySearcher
         ' find name of current domain
